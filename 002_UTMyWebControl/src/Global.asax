@@ -1,0 +1,1 @@
+<%@ Application Inherits="UT_MyWebControl.Global" %>
