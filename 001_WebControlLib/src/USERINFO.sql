@@ -1,0 +1,2 @@
+-- The users that LoginCheckLogic looks up.
+CREATE TABLE USERINFO (USERID TEXT PRIMARY KEY, PASSWORD TEXT NOT NULL);
