@@ -3,7 +3,7 @@ Imports System.Net
 Imports System.Text.RegularExpressions
 Imports Xunit
 
-''' <summary>The site as the start command serves it; stopped after the tests.</summary>
+''' <summary>The site as the start command serves it, on a database of two users; stopped after the tests.</summary>
 Public Class Site
     Implements IDisposable
 
@@ -11,6 +11,7 @@ Public Class Site
 
     Public Sub New()
         Dim start As New ProcessStartInfo("bash", IO.Path.GetFullPath("../../../../start")) With {.UseShellExecute = False}
+        start.EnvironmentVariables("OLEDB_ROOT") = MakeDatabase()
         Server = Process.Start(start)
         For attempt As Integer = 1 To 120
             Try
@@ -63,5 +64,22 @@ Public Class SiteTests
         Assert.Contains("<span id=""Label1""></span>", html)
         Assert.Contains("<span id=""Label2""></span>", html)
     End Sub
+
+    <Fact>
+    Public Sub WebForm2GreetsKnownUserAndRefusesOthers()
+        Dim html As String = Site.Fetch("WebForm2.aspx", LogIn("alice", "wonder"))
+        Assert.Contains("こんにちは aliceさん", html)
+        Assert.Contains("bgcolor=""#0055ff""", html)
+
+        For Each refused As NameValueCollection In {LogIn("alice", "builder"), LogIn("", "")}
+            html = Site.Fetch("WebForm2.aspx", refused)
+            Assert.Contains("ログイン出来ませんでした ", html)
+            Assert.Contains("bgcolor=""#ff5555""", html)
+        Next
+    End Sub
+
+    Private Shared Function LogIn(ByVal userID As String, ByVal password As String) As NameValueCollection
+        Return New NameValueCollection From {{"Login02$mUserID", userID}, {"Login02$mPassword", password}, {"Login02$Button1", "ログイン"}}
+    End Function
 
 End Class

@@ -3,7 +3,7 @@
 ''' HtmlTbl, not mHtmlTbl as in the first panel.
 ''' </summary>
 Public Class MyLoginControl02
-    Inherits System.Web.UI.UserControl
+    Inherits WebControlLib.LoginBase
 
 #Region " Web フォーム デザイナで生成されたコード "
 
@@ -36,6 +36,9 @@ Public Class MyLoginControl02
 
     Private Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'この位置にユーザー コードを配置してページを初期化してください
+        MyBase.mUserID = mUserID
+        MyBase.mPassword = mPassword
+        mHtmlTbl = HtmlTbl
 
     End Sub
 
