@@ -32,7 +32,6 @@ Public Class LoginCheckLogic
         Dim strSQL As String
         Dim ds As DataTable = New DataTable("TBL")
         Dim da As OleDbDataAdapter
-        Dim objEx As Exception
 
         strSQL = "select * from USERINFO where USERID=? AND PASSWORD=?"
 
@@ -48,8 +47,7 @@ Public Class LoginCheckLogic
             Return False
 
         Catch ex As Exception
-            objEx = ex
-            Throw objEx
+            Throw ex
 
         Finally
             ds.Dispose()
